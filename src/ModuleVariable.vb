@@ -150,6 +150,13 @@ Module ModuleVariable
     Public str4 As String '自动搜索 开孔补强部分
 
     Public Volu_QG As Double '//塔体封头筒体的容积
+    Public QG_SR As Double '//球罐内半径Ri(mm)
+    Public QG_T As Double '//球壳厚度δnb(mm)
+    Public QG_P As Double '//球罐计算压力(MPa)
+    Public Dt As Double '//凸缘接管外径φ(mm)
+    Public delt As Double '//凸缘接管壁厚δnt(mm)
+    Public R10 As Double '//内过渡圆角R1(mm)
+    Public R20 As Double '//外过渡圆角R2(mm)
     Public Volu As Double '//塔体总容积
     Public Volu_shang As Double '上部裙座容积
     Public Mmat As Double '//整台塔体总质量（按kg计）
