@@ -33,13 +33,39 @@ Module Ui
     End Sub
 
     Sub Run(ByVal action As Action)
-        Start()
-        host.Invoke(action)
+        Run(Function()
+                action()
+                Return True
+            End Function)
     End Sub
 
+    ''' <summary>Runs on the UI thread; a dialog left open past a minute is cancelled and fails the test.</summary>
     Function Run(Of T)(ByVal action As Func(Of T)) As T
         Start()
-        Return host.Invoke(action)
+        Dim result As IAsyncResult = host.BeginInvoke(action)
+        If Not result.AsyncWaitHandle.WaitOne(60000) Then
+            host.BeginInvoke(New Action(Sub()
+                                            For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray()
+                                                dialog.DialogResult = DialogResult.Cancel
+                                            Next
+                                        End Sub))
+            Throw New TimeoutException("a dialog was left open")
+        End If
+        Return host.EndInvoke(result)
+    End Function
+
+    ''' <summary>Creates a screen as the main window does and shows it.</summary>
+    Function Open(ByVal screen As Type) As Form
+        Return Run(Function()
+                       Dim form As Form = Activator.CreateInstance(screen)
+                       form.Show()
+                       Return form
+                   End Function)
+    End Function
+
+    ''' <summary>The control of that name on a form.</summary>
+    Function Find(ByVal form As Control, ByVal name As String) As Control
+        Return form.Controls.Find(name, True).Single()
     End Function
 
     ''' <summary>Queues the replies for the next dialogs and clears what was said.</summary>
@@ -69,14 +95,14 @@ Module Ui
     End Function
 
     ''' <summary>Clicks the dialog's button that reads text (OK, Yes, No, Save, Open...).</summary>
-    Function Click(ByVal text As String) As Action(Of Form)
+    Function Press(ByVal text As String) As Action(Of Form)
         Return Sub(dialog) ButtonOf(dialog, text).PerformClick()
     End Function
 
     ''' <summary>Types a file name into a file dialog and accepts it.</summary>
     Function FileName(ByVal path As String, ByVal button As String) As Action(Of Form)
         Return Sub(dialog)
-                   ControlsOf(dialog).OfType(Of ComboBox).First().Text = path
+                   ControlsOf(dialog).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
                    ButtonOf(dialog, button).PerformClick()
                End Sub
     End Function

@@ -1,0 +1,89 @@
+''' <summary>What the three analysis screens share: materials, settings screens and 返回.</summary>
+Public Class ScreenTests
+    Private Shared Function Rows(ByVal table As String) As String()
+        Dim script As String = File.ReadAllText(Path.Combine(Work, "Material.sql"))
+        Return Text.RegularExpressions.Regex.Matches(script, "INSERT INTO " & table & " VALUES \('([^']*)'").Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value).ToArray()
+    End Function
+
+    <Theory>
+    <InlineData(GetType(FrmShell))>
+    <InlineData(GetType(FrmCone))>
+    <InlineData(GetType(FrmHead))>
+    Sub LoadFillsMaterialListsAndPickingFillsModulus(ByVal screen As Type)
+        Dim form As Form = Ui.Open(screen)
+        Ui.Run(Sub()
+                   Dim plates As ComboBox = Ui.Find(form, "CobMatShell"), tubes As ComboBox = Ui.Find(form, "CobMatTube")
+                   Assert.Equal(Rows("钢板"), plates.Items.Cast(Of String).ToArray())
+                   Assert.Equal(Rows("钢管"), tubes.Items.Cast(Of String).ToArray())
+                   Ui.Find(form, "TxtTemp").Text = "100"
+                   plates.SelectedItem = "Q345R"
+                   Assert.Equal(ECMn(100).ToString(), Ui.Find(form, "TxtEshell").Text)
+                   tubes.SelectedItem = "S30408"
+                   Assert.Equal(EAuCrNi(100).ToString(), Ui.Find(form, "TxtEtube").Text)
+                   form.Close()
+               End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData(GetType(FrmShell))>
+    <InlineData(GetType(FrmCone))>
+    <InlineData(GetType(FrmHead))>
+    Sub NonlinearSettingsShowAndSaveCtrMac(ByVal screen As Type)
+        Dim ctr As String = Path.Combine(Work, "trans", "ctr.mac"), shipped As String = File.ReadAllText(ctr)
+        Dim form As Form = Ui.Open(screen)
+        Try
+            Dim boxes() As String = {"Txtkpout", "Txtkdefec", "Txtstep", "Txtarcmax", "Txtarcmin"}
+            Dim settings As Form = Ui.Run(Function() OpenedBy(form, "Button4"))
+            Assert.Equal({"2.4", "50", "20", "5", "0.0001"}, Ui.Run(Function() boxes.Select(Function(b) Ui.Find(settings, b).Text).ToArray()))
+            Fill(settings, "Txtkpout=3", "Txtstep=40")
+            Click(settings, "Button2")
+            Assert.Equal({"kpout=3", "kdefec=50", "step=40", "arcmax=5", "arcmin=0.0001"}, File.ReadAllLines(ctr))
+            settings = Ui.Run(Function() OpenedBy(form, "Button4"))
+            Assert.Equal({"3", "50", "40", "5", "0.0001"}, Ui.Run(Function() boxes.Select(Function(b) Ui.Find(settings, b).Text).ToArray()))
+            Click(settings, "Button1")
+        Finally
+            File.WriteAllText(ctr, shipped)
+            Ui.Run(Sub() form.Close())
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData(GetType(FrmShell))>
+    <InlineData(GetType(FrmCone))>
+    <InlineData(GetType(FrmHead))>
+    Sub SafetySettingsShowAndSaveSafetyDat(ByVal screen As Type)
+        Dim safety As String = Path.Combine(Work, "trans", "safety.dat"), shipped As String = File.ReadAllText(safety)
+        Dim form As Form = Ui.Open(screen)
+        Try
+            Dim settings As Form = Ui.Run(Function() OpenedBy(form, "BtnSafety"))
+            Assert.Equal({"3.0", "3.0"}, Ui.Run(Function() {Ui.Find(settings, "Txtkpout").Text, Ui.Find(settings, "Txtkdefec").Text}))
+            Fill(settings, "Txtkpout=2.5", "Txtkdefec=4")
+            Click(settings, "Button2")
+            Assert.Equal({"2.5", "4"}, File.ReadAllLines(safety))
+            settings = Ui.Run(Function() OpenedBy(form, "BtnSafety"))
+            Assert.Equal({"2.5", "4"}, Ui.Run(Function() {Ui.Find(settings, "Txtkpout").Text, Ui.Find(settings, "Txtkdefec").Text}))
+            Click(settings, "Button1")
+        Finally
+            File.WriteAllText(safety, shipped)
+            Ui.Run(Sub() form.Close())
+        End Try
+    End Sub
+
+    Private Shared Function OpenedBy(ByVal form As Form, ByVal button As String) As Form
+        Dim before = Application.OpenForms.Cast(Of Form).ToList()
+        DirectCast(Ui.Find(form, button), Button).PerformClick()
+        Return Application.OpenForms.Cast(Of Form).Single(Function(f) Not before.Contains(f))
+    End Function
+
+    <Theory>
+    <InlineData(GetType(FrmShell), "Button6")>
+    <InlineData(GetType(FrmCone), "Button7")>
+    <InlineData(GetType(FrmHead), "Button6")>
+    Sub BackShowsMainWindowAndClosesScreen(ByVal screen As Type, ByVal back As String)
+        Dim form As Form = Ui.Open(screen)
+        Ui.Run(Sub() FrmMain1.Hide())
+        Click(form, back)
+        Assert.True(Ui.Run(Function() FrmMain1.Visible))
+        Assert.True(form.IsDisposed)
+    End Sub
+End Class
