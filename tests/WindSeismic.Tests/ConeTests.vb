@@ -1,52 +1,11 @@
 Public Class ConeTests
     <Fact>
-    Sub ComputeWritesCommandFilesAndEnablesReport()
-        Dim form As Form = Ui.Open(GetType(FrmCone))
-        Fill(form, ConeInput)
-        Compute(form)
-        Assert.Equal(CommandFiles, Written())
-        Assert.Equal({"Pout=0.4", "dnB=2000", "dnS=1000", "angcone=30", "hztube=400", "dto=200", "theta=90", "Ltube=300", "Tshshang=10",
-                      "Tshxia=12", "Tshcone=14", "Ttube=8", "Hshang=500", "Hxia=600", "Eshell=200000", "roushell=7850", "Etube=190000",
-                      "routube=7850", "Nmainarc=16", "KSHten=1"}, File.ReadAllLines(Path.Combine(Work, "Para.dat")))
-        Assert.Equal({"Browse For Folder", "ANSYS命令文件保存于文件夹<" & Work & ">中！继续运行ANSYS吗？"}, Ui.Said)
-        Assert.True(Ui.Run(Function() Ui.Find(form, "Button5").Enabled))
-        Ui.Run(Sub() form.Close())
-    End Sub
-
-    <Theory>
-    <InlineData("TxtAngcone=0", "半锥角输入错误！")>
-    <InlineData("TxtdnS=2500", "锥壳大端小端尺寸输入错误！")>
-    <InlineData("TxtHztube=50", "开孔过大或位置超限，超过了锥壳长度，请重新输入数据！")>
-    Sub BadGeometryStopsWithItsMessage(ByVal bad As String, ByVal message As String)
-        Dim form As Form = Ui.Open(GetType(FrmCone))
-        Fill(form, ConeInput)
-        Fill(form, bad)
-        Clear()
-        Ui.Expect()
-        Click(form, "Button2")
-        Assert.Equal({message}, Ui.Said)
-        Assert.Empty(Written())
-        Ui.Run(Sub() form.Close())
-    End Sub
-
-    <Fact>
     Sub QuestionMarkShowsConeHeight()
         Dim form As Form = Ui.Open(GetType(FrmCone))
         Fill(form, ConeInput)
         Ui.Expect(Ui.Press("OK"))
         Click(form, "Button6")
         Assert.Equal({"锥壳高度为：866.0"}, Ui.Said)
-        Ui.Run(Sub() form.Close())
-    End Sub
-
-    <Fact>
-    Sub SavedDataOpensAgain()
-        Dim form As Form = Ui.Open(GetType(FrmCone))
-        Fill(form, ConeInput)
-        Ui.Run(Sub() DirectCast(Ui.Find(form, "CobMatTube"), ComboBox).SelectedItem = "20")
-        Dim boxes = ConeInput.Select(Function(b) b.Split("="c)(0)).Concat({"CobMatShell", "CobMatTube"}).ToArray()
-        Dim saved = Ui.Run(Function() boxes.Select(Function(b) Ui.Find(form, b).Text).ToArray())
-        Assert.Equal(saved, RoundTrip(form, "cone.DKC", boxes))
         Ui.Run(Sub() form.Close())
     End Sub
 

@@ -24,6 +24,61 @@ Public Class ScreenTests
                End Sub)
     End Sub
 
+    Public Shared ReadOnly Computations As Object()() = {
+        New Object() {GetType(FrmShell), New String() {"Pout=0.5", "dn=1000", "Tshell=10", "h=2000", "hx=1000", "dto=200", "theta=90", "Ltube=300", "Ttube=8",
+            "Eshell=200000", "roushell=7850", "Etube=190000", "routube=7850", "Nmainarc=8", "KSHten=1"}},
+        New Object() {GetType(FrmCone), New String() {"Pout=0.4", "dnB=2000", "dnS=1000", "angcone=30", "hztube=400", "dto=200", "theta=90", "Ltube=300",
+            "Tshshang=10", "Tshxia=12", "Tshcone=14", "Ttube=8", "Hshang=500", "Hxia=600", "Eshell=200000", "roushell=7850", "Etube=190000",
+            "routube=7850", "Nmainarc=16", "KSHten=1"}},
+        New Object() {GetType(FrmHead), New String() {"Pout=0.3", "dn=1000", "Tshell=10", "Hsh=250", "Xoff=200", "dto=200", "theta=90", "Ltube=300", "Ttube=8",
+            "Eshell=200000", "roushell=7850", "Etube=190000", "routube=7850", "Nmainarc=24", "KSHten=0"}}}
+
+    <Theory>
+    <MemberData(NameOf(Computations))>
+    Sub ComputeWritesCommandFilesAndEnablesReport(ByVal screen As Type, ByVal para() As String)
+        Dim form As Form = Ui.Open(screen)
+        Fill(form, InputOf(screen))
+        Compute(form)
+        Assert.Equal(CommandFiles, Written())
+        Assert.Equal(para, File.ReadAllLines(Path.Combine(Work, "Para.dat")))
+        Assert.Equal({"Browse For Folder", "ANSYS命令文件保存于文件夹<" & Work & ">中！继续运行ANSYS吗？"}, Ui.Said)
+        Assert.True(Ui.Run(Function() Ui.Find(form, "Button5").Enabled))
+        Ui.Run(Sub() form.Close())
+    End Sub
+
+    <Theory>
+    <InlineData(GetType(FrmShell), "Txtdto=1200", "接管直径尺寸过大，请重新输入数据！")>
+    <InlineData(GetType(FrmShell), "TxtHztube=50", "开孔过大或位置超限，超过了筒体长度，请重新输入数据！")>
+    <InlineData(GetType(FrmCone), "TxtAngcone=0", "半锥角输入错误！")>
+    <InlineData(GetType(FrmCone), "TxtdnS=2500", "锥壳大端小端尺寸输入错误！")>
+    <InlineData(GetType(FrmCone), "TxtHztube=50", "开孔过大或位置超限，超过了锥壳长度，请重新输入数据！")>
+    Sub BadGeometryStopsWithItsMessage(ByVal screen As Type, ByVal bad As String, ByVal message As String)
+        Dim form As Form = Ui.Open(screen)
+        Fill(form, InputOf(screen))
+        Fill(form, bad)
+        Clear()
+        Ui.Expect()
+        Click(form, "Button2")
+        Assert.Equal({message}, Ui.Said)
+        Assert.Empty(Written())
+        Ui.Run(Sub() form.Close())
+    End Sub
+
+    <Theory>
+    <InlineData(GetType(FrmShell), "shell.DKS", "CobMatShell", "Q345R")>
+    <InlineData(GetType(FrmCone), "cone.DKC", "CobMatTube", "20")>
+    <InlineData(GetType(FrmHead), "head.DKH", "CobMatShell", "S31608")>
+    Sub SavedDataOpensAgain(ByVal screen As Type, ByVal file As String, ByVal list As String, ByVal material As String)
+        Dim form As Form = Ui.Open(screen)
+        Fill(form, InputOf(screen))
+        Ui.Run(Sub() DirectCast(Ui.Find(form, list), ComboBox).SelectedItem = material)
+        Fill(form, "TxtEshell=201000")
+        Dim boxes = InputOf(screen).Select(Function(b) b.Split("="c)(0)).Concat({"CobMatShell", "CobMatTube"}).ToArray()
+        Dim saved = Ui.Run(Function() boxes.Select(Function(b) Ui.Find(form, b).Text).ToArray())
+        Assert.Equal(saved, RoundTrip(form, file, boxes))
+        Ui.Run(Sub() form.Close())
+    End Sub
+
     <Theory>
     <InlineData(GetType(FrmShell))>
     <InlineData(GetType(FrmCone))>

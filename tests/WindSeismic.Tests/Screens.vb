@@ -14,6 +14,11 @@ Module Screens
     Public ReadOnly HeadInput() As String = {"TxtPout=0.3", "TxtTemp=100", "Txtdn=1000", "TxtTshell=10", "TxtHsh=250", "TxtXoff=200",
         "Txtdto=200", "TxtTheta=90", "TxtLtube=300", "TxtTtube=8", "TxtEshell=200000", "TxtEtube=190000"}
 
+    Function InputOf(ByVal screen As Type) As String()
+        If screen Is GetType(FrmCone) Then Return ConeInput
+        Return If(screen Is GetType(FrmHead), HeadInput, ShellInput)
+    End Function
+
     Sub Fill(ByVal form As Form, ByVal ParamArray boxes() As String)
         Ui.Run(Sub()
                    For Each box In boxes
