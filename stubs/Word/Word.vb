@@ -11,17 +11,13 @@ Namespace Microsoft.Office.Interop.Word
     Public Enum WdParagraphAlignment
         wdAlignParagraphLeft = 0
         wdAlignParagraphCenter = 1
-        wdAlignParagraphRight = 2
     End Enum
 
     Public Enum WdHeaderFooterIndex
         wdHeaderFooterPrimary = 1
-        wdHeaderFooterFirstPage = 2
-        wdHeaderFooterEvenPages = 3
     End Enum
 
     Public Enum WdColor
-        wdColorAutomatic = -16777216
         wdColorBlack = 0
         wdColorRed = 255
     End Enum
@@ -56,8 +52,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Document
-        Public ReadOnly Name As String
-        Public ReadOnly FullName As String
+        Private ReadOnly FullName As String
         Public ReadOnly Content As Range
         Public ReadOnly Tables As Tables
         Public ReadOnly InlineShapes As InlineShapes
@@ -65,7 +60,6 @@ Namespace Microsoft.Office.Interop.Word
         Friend ReadOnly Blocks As New List(Of IBlock)
 
         Friend Sub New(ByVal docName As String)
-            Name = docName
             FullName = Path.Combine(Path.GetTempPath(), docName & ".txt")
             Content = New Range(Me, Nothing)
             Tables = New Tables(Me)
@@ -137,7 +131,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Bold As Boolean
         Public Name As String
         Public Size As Single
-        Public Color As WdColor = WdColor.wdColorAutomatic
+        Public Color As WdColor
     End Class
 
     Public Class ParagraphFormat
@@ -312,11 +306,8 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class PageNumbers
-        Public Count As Integer
-
         ' Adds a page number field to the footer; a plain text document has no pages to number.
         Public Sub Add(ByVal PageNumberAlignment As Integer, ByVal FirstPage As Boolean)
-            Count += 1
         End Sub
     End Class
 
