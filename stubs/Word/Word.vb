@@ -95,22 +95,22 @@ Namespace Microsoft.Office.Interop.Word
 
     Public Class Range
         Private ReadOnly doc As Document
-        Private ReadOnly owner As IBlock
+        Friend ReadOnly Owner As IBlock
         Private value As String = ""
         Public ReadOnly Font As New Font()
 
         Friend Sub New(ByVal document As Document, ByVal block As IBlock)
             doc = document
-            owner = block
+            Owner = block
         End Sub
 
         Public Property Text() As String
             Get
-                If owner Is Nothing Then Return doc.ToText()
+                If Owner Is Nothing Then Return doc.ToText()
                 Return value
             End Get
             Set(ByVal text As String)
-                If owner Is Nothing Then Throw New NotSupportedException("the whole document's text is not replaced here")
+                If Owner Is Nothing Then Throw New NotSupportedException("the whole document's text is not replaced here")
                 value = text
                 doc.Save()
             End Set
@@ -123,7 +123,7 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         Public Sub InsertParagraphAfter()
-            doc.Insert(New Paragraph(doc), owner)
+            doc.Insert(New Paragraph(doc), Owner)
         End Sub
     End Class
 
@@ -184,18 +184,11 @@ Namespace Microsoft.Office.Interop.Word
             doc = document
         End Sub
 
-        ' The table takes the place just after the paragraph that holds the range.
+        ' The table takes the place just after the block that holds the range.
         Public Function Add(ByVal at As Range, ByVal NumRows As Integer, ByVal NumColumns As Integer) As Table
             Dim tbl As New Table(doc, NumRows, NumColumns)
-            doc.Insert(tbl, LastParagraph(at))
+            doc.Insert(tbl, at.Owner)
             Return tbl
-        End Function
-
-        Private Function LastParagraph(ByVal at As Range) As IBlock
-            For Each block As IBlock In doc.Blocks
-                If TypeOf block Is Paragraph AndAlso DirectCast(block, Paragraph).Range Is at Then Return block
-            Next
-            Return Nothing
         End Function
     End Class
 
