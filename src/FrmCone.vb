@@ -90,6 +90,9 @@ Public Class FrmCone
         ' These calls precede writing the new files; Button5 later reads .bmp and .ini files from
         ' this folder to decide what the report contains.
         DeleExt(AnsysJobFile, "bmp")
+        File.Delete(AnsysJobFile & "\Lrst.ini")
+        File.Delete(AnsysJobFile & "\NonLrst.ini")
+        File.Delete(AnsysJobFile & "\NonLrst2.ini")
         DeleExt(AnsysJobFile, "txt")
         DeleExt(AnsysJobFile, "BCS")
         DeleExt(AnsysJobFile, "esav")
