@@ -333,6 +333,7 @@ Public Class FrmHead
 
         Eshell = InputTxt(TxtEshell)
         Etube = InputTxt(TxtEtube)
+        Temp = InputTxt(TxtTemp)
         '获取计算书所需结果
         '读取稳定性安全系数
         Dim objReader As System.IO.StreamReader
