@@ -104,12 +104,14 @@ Partial Public Class FrmRTB
         ' even neighbour.
         hA2 = Round(0.8450704225352113 * c / 10, 0) * 10
 
-        ' Accepting the prompt only rewrites the text box and leaves before anything is computed,
-        ' so the user must press calculate again. Declining goes on with the entered height.
+        ' Accepting the prompt rewrites the text box, disables the exports and leaves before anything
+        ' is computed, so the user must press calculate again. Declining goes on with the entered height.
         If Hpver > hA2 Then
             h1 = MsgBox("立板高度H1过高，建议高度值：" + hA2.ToString + "，是否修改？", MsgBoxStyle.YesNo, "设计参数修改")
             If h1 = MsgBoxResult.Yes Then
                 TxtHpver.Text = hA2.ToString
+                Button4.Enabled = False
+                Button6.Enabled = False
                 Exit Sub
             End If
         End If
@@ -123,6 +125,8 @@ Partial Public Class FrmRTB
             L1 = MsgBox("托板高度H过高，建议高度值：" + hA.ToString + "，是否修改？", MsgBoxStyle.YesNo, "设计参数修改")
             If L1 = MsgBoxResult.Yes Then
                 TxtTB_H.Text = hA.ToString
+                Button4.Enabled = False
+                Button6.Enabled = False
                 Exit Sub
             End If
         End If
@@ -389,8 +393,10 @@ Partial Public Class FrmRTB
         fs.Close()
 
         ' Only TxtmA is cleared. The module-level values used by the exports keep those of the
-        ' last calculation, and the export buttons stay in their current state.
+        ' last calculation, so the export buttons are disabled until the next calculation.
         TxtmA.Text = ""
+        Button4.Enabled = False
+        Button6.Enabled = False
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
