@@ -21,9 +21,10 @@ Public Class FrmSafety
 
         ' safety.dat holds two locked lines, linear then nonlinear, in the same order Button2
         ' writes them.
-        Dim sr As StreamReader = File.OpenText(Application.StartupPath + "\trans\safety.dat")
+        Dim sr As StreamReader = Nothing
 
         Try
+            sr = File.OpenText(Application.StartupPath + "\trans\safety.dat")
             Txtkpout.Text = StrPass(sr.ReadLine()) '线性
             Txtkdefec.Text = StrPass(sr.ReadLine())  '非线性
         Catch exp As Exception
@@ -33,7 +34,7 @@ Public Class FrmSafety
         End Try
 
         Console.WriteLine("The end of the stream has been reached.")
-        sr.Close()
+        If Not sr Is Nothing Then sr.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
