@@ -15,9 +15,10 @@ Public Class FrmSetNonlinear
         Me.Left = (scr.WorkingArea.Right - Me.Width) / 2
         Me.Top = (scr.WorkingArea.Bottom - Me.Height) / 2
 
-        Dim filereadr As StreamReader = File.OpenText(Application.StartupPath & "\trans\ctr.mac")
+        Dim filereadr As StreamReader = Nothing
         Dim line As String
         Try
+            filereadr = File.OpenText(Application.StartupPath & "\trans\ctr.mac")
             line = StrPass(filereadr.ReadLine)
             ' Strips the "kpout=" key written on save. Each count below equals the length of its
             ' key, so renaming a key means changing its count.
@@ -46,7 +47,7 @@ Public Class FrmSetNonlinear
         End Try
 
         Console.WriteLine("The end of the stream has been reached.")
-        filereadr.Close()
+        If filereadr IsNot Nothing Then filereadr.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
