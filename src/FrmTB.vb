@@ -119,8 +119,8 @@ Public Class FrmTB
         ' Snow on the projected disc: mm² × 1e-6 gives m², times Pa gives N, times Cs, then
         ' divided by gravity to give mass.
         m4 = Pi / 4 / gravity * QGDo ^ 2 * SnowP * Cs * 0.000001
-        m6ZT = Pi * (ZTdo ^ 2 - ZTdi ^ 2) / 4 * QG_H * RouSteel * 1.0E-9
-        m6lagan = Pi * (dlagan ^ 2) / 4 * L_lagan * RouSteel * 1.0E-9
+        m6ZT = Pi * (ZTdo ^ 2 - ZTdi ^ 2) / 4 * QG_H * RouSteel * 1.0E-9 * ZT_N
+        m6lagan = Pi * (dlagan ^ 2) / 4 * L_lagan * RouSteel * 1.0E-9 * ZT_N
 
         ' Rod area in mm², rounded to one decimal for Para.dat; d = 30 gives 706.86, written as
         ' 706.9.
