@@ -126,8 +126,8 @@ Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.Event
         ' gives newtons, which are scaled by Cs and divided by gravity to give kg.
         m4 = Pi / 4 / gravity * (QGDo ^ 2) * SnowP * Cs / (1000 ^ 2)  '积雪质量m4
         '当前球罐最外缘到球壳中心距离：QG_SR+QG_T/2
-        m6ZT = Pi * (ZTdo ^ 2 - ZTdi ^ 2) * QG_H * RouSteel / 4 / (1000 ^ 3) '支柱质量m6
-        m6lagan = Pi * (dlagan ^ 2) * Dou0 * RouSteel / 4 / (1000 ^ 3)  '拉杆质量m6lagan
+        m6ZT = ZT_N * Pi * (ZTdo ^ 2 - ZTdi ^ 2) * QG_H * RouSteel / 4 / (1000 ^ 3) '支柱质量m6
+        m6lagan = ZT_N * Pi * (dlagan ^ 2) * Dou0 * RouSteel / 4 / (1000 ^ 3)  '拉杆质量m6lagan
 
         ' Rod cross-section in mm², rounded to one decimal for Para.dat; d 40 gives 1256.6.
         Alink8 = Pi * (dlagan ^ 2) / 4
