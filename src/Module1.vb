@@ -101,11 +101,15 @@ Module Module1
 
         ' There is no per-line Try here, so a conversion error from a non-numeric line reaches the
         ' caller instead of becoming 0.
-        For i = 1 To n
-            V = sr.ReadLine
-        Next
-        Console.WriteLine("The end of the stream has been reached.")
-        sr.Close()
+        If sr Is Nothing Then Return V
+        Try
+            For i = 1 To n
+                V = sr.ReadLine
+            Next
+            Console.WriteLine("The end of the stream has been reached.")
+        Finally
+            sr.Close()
+        End Try
         Data = V
     End Function
     ''' <summary>
