@@ -489,13 +489,16 @@ Module ModuleAccess
         Dim D As OleDb.OleDbDataReader
         Dim values As Double
         D = command1.ExecuteReader()
-        ' Only the first matching row is used. If no row matches, Read returns False and Item(0)
-        ' throws.
-        D.Read()
-        ' A null cell comes back as DBNull, which cannot be converted to Double.
-        values = D.Item(0)
-        D.Close()
-        ConMat.Close()
+        Try
+            ' Only the first matching row is used. If no row matches, Read returns False and Item(0)
+            ' throws.
+            D.Read()
+            ' A null cell comes back as DBNull, which cannot be converted to Double.
+            values = D.Item(0)
+        Finally
+            D.Close()
+            ConMat.Close()
+        End Try
         ReadDataCons = values
     End Function
 
@@ -514,10 +517,13 @@ Module ModuleAccess
         Dim D As OleDb.OleDbDataReader
         Dim values As Double
         D = command1.ExecuteReader()
-        D.Read()
-        values = D.Item(0)
-        D.Close()
-        ConMat.Close()
+        Try
+            D.Read()
+            values = D.Item(0)
+        Finally
+            D.Close()
+            ConMat.Close()
+        End Try
         ReadData = values
     End Function
 
