@@ -2,7 +2,7 @@ Module ModuleReadStress
 
     ''' <summary>
     ''' Reads a fixed-layout path file "&lt;FileName&gt;\&lt;PathName&gt;&lt;NumPath&gt;.txt". There
-    ''' is no Try here, so a missing file or a short line raises the exception to the caller.
+    ''' is no Catch here, so a missing file or a short line raises the exception to the caller.
     ''' </summary>
     Public Function ReadPmStress(ByVal FileName As String, ByVal PathName As String, ByVal NumPath As Integer) As Double
         '读取接管与壳体连接点处的一次总体薄膜应力
@@ -23,13 +23,16 @@ Module ModuleReadStress
         Dim line, res As String
         Dim myFile As System.IO.StreamReader
         myFile = System.IO.File.OpenText(FileName + "\" + PathName + NumPath.ToString + ".txt")
-        For i = 1 To NRowStress
-            line = myFile.ReadLine()
-        Next i
-        res = line.Substring(FirstStress, StrLenthStress)
-        ReadPmStress = res
-        System.Console.WriteLine("The end of the stream has been reached.")
-        myFile.Close()
+        Try
+            For i = 1 To NRowStress
+                line = myFile.ReadLine()
+            Next i
+            res = line.Substring(FirstStress, StrLenthStress)
+            ReadPmStress = res
+            System.Console.WriteLine("The end of the stream has been reached.")
+        Finally
+            myFile.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -51,22 +54,25 @@ Module ModuleReadStress
         Dim line, res As String
         Dim myFile As System.IO.StreamReader
         myFile = System.IO.File.OpenText(FileName + "\" + PathName + NumPath.ToString + ".txt")
-        For i = 1 To NRowStress
+        Try
+            For i = 1 To NRowStress
+                line = myFile.ReadLine()
+            Next i
+            res = line.Substring(FirstStress, StrLenthStress)
+            Dim res1 As Double = res
+            ' Each further ReadLine moves one row down. The three reads must stay in sequence.
             line = myFile.ReadLine()
-        Next i
-        res = line.Substring(FirstStress, StrLenthStress)
-        Dim res1 As Double = res
-        ' Each further ReadLine moves one row down. The three reads must stay in sequence.
-        line = myFile.ReadLine()
-        res = line.Substring(FirstStress, StrLenthStress)
-        Dim res2 As Double = res
-        line = myFile.ReadLine()
-        res = line.Substring(FirstStress, StrLenthStress)
-        Dim res3 As Double = res
-        Dim allRes As Double = Math.Max(res1, Math.Max(res2, res3))
-        ReadPmPbStress = allRes
-        System.Console.WriteLine("The end of the stream has been reached.")
-        myFile.Close()
+            res = line.Substring(FirstStress, StrLenthStress)
+            Dim res2 As Double = res
+            line = myFile.ReadLine()
+            res = line.Substring(FirstStress, StrLenthStress)
+            Dim res3 As Double = res
+            Dim allRes As Double = Math.Max(res1, Math.Max(res2, res3))
+            ReadPmPbStress = allRes
+            System.Console.WriteLine("The end of the stream has been reached.")
+        Finally
+            myFile.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -88,21 +94,24 @@ Module ModuleReadStress
         Dim line, res As String
         Dim myFile As System.IO.StreamReader
         myFile = System.IO.File.OpenText(FileName + "\" + PathName + NumPath.ToString + ".txt")
-        For i = 1 To NRowStress
+        Try
+            For i = 1 To NRowStress
+                line = myFile.ReadLine()
+            Next i
+            res = line.Substring(FirstStress, StrLenthStress)
+            Dim res1 As Double = res
             line = myFile.ReadLine()
-        Next i
-        res = line.Substring(FirstStress, StrLenthStress)
-        Dim res1 As Double = res
-        line = myFile.ReadLine()
-        res = line.Substring(FirstStress, StrLenthStress)
-        Dim res2 As Double = res
-        line = myFile.ReadLine()
-        res = line.Substring(FirstStress, StrLenthStress)
-        Dim res3 As Double = res
-        Dim allRes As Double = Math.Max(res1, Math.Max(res2, res3))
-        ReadTotalStress = allRes
-        System.Console.WriteLine("The end of the stream has been reached.")
-        myFile.Close()
+            res = line.Substring(FirstStress, StrLenthStress)
+            Dim res2 As Double = res
+            line = myFile.ReadLine()
+            res = line.Substring(FirstStress, StrLenthStress)
+            Dim res3 As Double = res
+            Dim allRes As Double = Math.Max(res1, Math.Max(res2, res3))
+            ReadTotalStress = allRes
+            System.Console.WriteLine("The end of the stream has been reached.")
+        Finally
+            myFile.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -121,6 +130,7 @@ Module ModuleReadStress
             System.Console.WriteLine("The end of the stream has been reached.")
             myFile.Close()
         Catch e As Exception
+            If myFile IsNot Nothing Then myFile.Close()
             ReadSintMax = 0
         End Try
     End Function
@@ -141,6 +151,7 @@ Module ModuleReadStress
             System.Console.WriteLine("The end of the stream has been reached.")
             myFile.Close()
         Catch e As Exception
+            If myFile IsNot Nothing Then myFile.Close()
             ReadPcr = 0
         End Try
     End Function
