@@ -5,7 +5,7 @@ Module ModuleReadgeo
     ''' 0.
     ''' </summary>
     Public Function ReadPara(ByVal FileName As String, ByVal ProName As String, ByVal txt As String, ByVal Row As Integer) As Double
-        Dim myFile As System.IO.StreamReader
+        Dim myFile As System.IO.StreamReader = Nothing
         Dim k As Integer
         Try
             myFile = System.IO.File.OpenText(FileName + "\" + ProName + "_00." + txt)
@@ -16,6 +16,8 @@ Module ModuleReadgeo
             myFile.Close()
         Catch e As System.Exception
             ReadPara = 0
+        Finally
+            If myFile IsNot Nothing Then myFile.Close()
         End Try
 
     End Function
@@ -44,7 +46,7 @@ Module ModuleReadgeo
     ''' Nend is a length passed to Substring, not an end index. First is zero-based.
     ''' </summary>
     Public Function ReadParaCom(ByVal FileName As String, ByVal ProName As String, ByVal Row As Integer, ByVal First As Integer, ByVal Nend As Integer) As Double
-        Dim myFile As System.IO.StreamReader
+        Dim myFile As System.IO.StreamReader = Nothing
         Dim line As String
         Dim k As Integer
         Try
@@ -57,12 +59,14 @@ Module ModuleReadgeo
             myFile.Close()
         Catch e As System.Exception
             ReadParaCom = 0
+        Finally
+            If myFile IsNot Nothing Then myFile.Close()
         End Try
 
     End Function
 
     Public Function ReadStrCom(ByVal FileName As String, ByVal ProName As String, ByVal Row As Integer, ByVal First As Integer, ByVal Nend As Integer) As String
-        Dim myFile As System.IO.StreamReader
+        Dim myFile As System.IO.StreamReader = Nothing
         Dim line As String
         Dim k As Integer
         Try
@@ -77,6 +81,8 @@ Module ModuleReadgeo
             ' The numeric 0 is converted to the string "0", so on failure callers see "0" rather
             ' than an empty string.
             ReadStrCom = 0
+        Finally
+            If myFile IsNot Nothing Then myFile.Close()
         End Try
     End Function
 
