@@ -115,8 +115,8 @@ Public Class FrmZL
         ' SnowP in Pa times the projected area π/4·QGDo² (10^-6 turns mm² into m²) and Cs is a
         ' force in N. Dividing by gravity turns it into a mass.
         m4 = Pi / 4 / gravity * QGDo ^ 2 * SnowP * Cs * 10 ^ -6    '='积雪质量m4(吨)
-        m6ZT = Pi * (ZTdo ^ 2 - ZTdi ^ 2) / 4 * QG_H * RouSteel * 10 ^ -9    '='支柱质量m6(吨)
-        m6lagan = Pi * dlagan ^ 2 / 4 * c * RouSteel * 10 ^ -9
+        m6ZT = ZT_N * Pi * (ZTdo ^ 2 - ZTdi ^ 2) / 4 * QG_H * RouSteel * 10 ^ -9    '='支柱质量m6(吨)
+        m6lagan = ZT_N * Pi * dlagan ^ 2 / 4 * c * RouSteel * 10 ^ -9
         ' Brace cross-section in mm², rounded to 0.1 and written to Para.dat. A d of 50 gives
         ' 1963.5.
         Alink8 = Pi * dlagan ^ 2 / 4    '=PI()*d^2/4
