@@ -82,6 +82,9 @@ Public Class FrmHead
             ' Clearing the old bitmaps matters for the report: Button5 adds the nonlinear rows and
             ' section only when NonLBK000.bmp exists, so an old picture would bring in stale
             ' nonlinear results.
+            System.IO.File.Delete(AnsysJobFile & "\Lrst.ini")
+            System.IO.File.Delete(AnsysJobFile & "\NonLrst.ini")
+            System.IO.File.Delete(AnsysJobFile & "\NonLrst2.ini")
             DeleExt(AnsysJobFile, "txt")
             DeleExt(AnsysJobFile, "BCS")
             DeleExt(AnsysJobFile, "esav")

@@ -86,6 +86,9 @@ Public Class FrmShell
         ' NonLBK000.bmp to decide on the nonlinear section, so leftover images would change what
         ' it includes.
         DeleExt(AnsysJobFile, "bmp")
+        File.Delete(AnsysJobFile & "\Lrst.ini")
+        File.Delete(AnsysJobFile & "\NonLrst.ini")
+        File.Delete(AnsysJobFile & "\NonLrst2.ini")
         DeleExt(AnsysJobFile, "txt")
         DeleExt(AnsysJobFile, "BCS")
         DeleExt(AnsysJobFile, "esav")
