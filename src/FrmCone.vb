@@ -277,6 +277,7 @@ Public Class FrmCone
         Tshcone = InputTxt(TxtTshcone) : Ttube = InputTxt(TxtTtube)
         Hshang = InputTxt(TxtHshang) : Hxia = InputTxt(TxtHxia)
         Eshell = InputTxt(TxtEshell) : Etube = InputTxt(TxtEtube)
+        Temp = InputTxt(TxtTemp)
         '------安全系数----------
         Dim FSafety As StreamReader = File.OpenText(Application.StartupPath & "\trans\safety.dat")
         Try
@@ -434,8 +435,6 @@ Public Class FrmCone
             s6c(8) = "非线性失稳安全系数"
             SA(1) = CobMatShell.Text : SA(2) = Eshell.ToString() : SA(3) = CobMatTube.Text : SA(4) = Etube.ToString()
             SA(5) = Pout.ToString()
-            ' Temp is not reread here; it holds the value taken from TxtTemp at the last material
-            ' selection.
             SA(6) = Temp.ToString() : SA(7) = Nb.ToString() : SA(8) = Nb2.ToString()
             InsertTextBold("2.材料及载荷数据", wdDoc)
             wdApp.Selection.GoTo()

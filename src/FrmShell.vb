@@ -304,6 +304,7 @@ Public Class FrmShell
         Ttube = InputTxt(TxtTtube)
         Eshell = InputTxt(TxtEshell)
         Etube = InputTxt(TxtEtube)
+        Temp = InputTxt(TxtTemp)
 
         Dim Objx As Word.Application
         Dim MyDoc As Word.Document
@@ -517,8 +518,6 @@ Public Class FrmShell
             strXLS1(3) = CobMatTube.Text()
             strXLS1(4) = Etube.ToString()
             strXLS1(5) = Pout.ToString()
-            ' Temp is not re-read in this method. It holds the temperature from the last material
-            ' selection.
             strXLS1(6) = Temp.ToString()
             strXLS1(7) = Nb.ToString()
             strXLS1(8) = Nb2.ToString()
