@@ -367,6 +367,8 @@ Public Class FrmTB
 
             Console.WriteLine("The end of the stream has been reached.")
             fs.Close()
+            Me.Button4.Enabled = False
+            Me.Button6.Enabled = False
         End If
     End Sub
 

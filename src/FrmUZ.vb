@@ -357,8 +357,8 @@ Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.Event
         ' Opening is outside the Try as well.
         Dim sr As IO.StreamReader = IO.File.OpenText(Str)
         Try
-            ' Loading only fills the controls. Nothing is recalculated, and the export buttons
-            ' keep their state.
+            ' Loading only fills the controls. Nothing is recalculated, so the export buttons
+            ' are disabled until the next calculation.
             TxtQG_SR.Text = StrPass(sr.ReadLine)
             TxtQG_T.Text = StrPass(sr.ReadLine)
             TxtQG_H.Text = StrPass(sr.ReadLine)
@@ -391,6 +391,8 @@ Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.Event
         End Try
         Console.WriteLine("The end of the stream has been reached.")
         sr.Close()
+        Button4.Enabled = False
+        Button6.Enabled = False
 
     End Sub
 

@@ -312,8 +312,8 @@ Public Class FrmZL
         myStreamWriter.Close()
     End Sub
     ''' <summary>
-    ''' Loading only refills the controls. It does not recalculate and leaves the export buttons as
-    ''' they are.
+    ''' Loading only refills the controls. It does not recalculate, so the export buttons are
+    ''' disabled until the next calculation.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim sMilkFile As String
@@ -370,6 +370,8 @@ Public Class FrmZL
 
         Console.WriteLine("The end of the stream has been reached.")
         myStreamReader.Close()
+        Me.Button4.Enabled = False
+        Me.Button6.Enabled = False
 
 
     End Sub
