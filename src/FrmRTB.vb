@@ -147,8 +147,8 @@ Partial Public Class FrmRTB
         ' The projected area πDo²/4 is converted from mm² to m² by 1e-6, multiplied by SnowP and
         ' Cs, and divided by gravity so it can be summed with the masses in m0.
         m4 = Pi / 4 / gravity * QGDo ^ 2 * SnowP * Cs * 0.000001       '球罐所受积雪总重(KN)
-        m6ZT = Pi * (ZTdo ^ 2 - ZTdi ^ 2) / 4 * QG_H * RouSteel * 0.000000001    '支柱质量(t)
-        m6lagan = Pi * dlagan ^ 2 / 4 * L2 * RouSteel * 0.000000001             '拉杆质量(t)
+        m6ZT = ZT_N * Pi * (ZTdo ^ 2 - ZTdi ^ 2) / 4 * QG_H * RouSteel * 0.000000001    '支柱质量(t)
+        m6lagan = ZT_N * Pi * dlagan ^ 2 / 4 * L2 * RouSteel * 0.000000001             '拉杆质量(t)
         ' Tie-rod cross-section in mm², rounded to 0.1 and exported to Para.dat as Alink8. For
         ' example, d = 30 gives 706.9.
         Alink8 = Pi * dlagan ^ 2 / 4
