@@ -544,10 +544,13 @@ Module ModuleAccess
         Dim D As OleDb.OleDbDataReader
         Dim values As String
         D = command1.ExecuteReader()
-        D.Read()
-        values = D.Item(0)
-        D.Close()
-        ConMat.Close()
+        Try
+            D.Read()
+            values = D.Item(0)
+        Finally
+            D.Close()
+            ConMat.Close()
+        End Try
         ReadString = values
     End Function
 
