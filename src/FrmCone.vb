@@ -279,15 +279,16 @@ Public Class FrmCone
         Eshell = InputTxt(TxtEshell) : Etube = InputTxt(TxtEtube)
         Temp = InputTxt(TxtTemp)
         '------安全系数----------
-        Dim FSafety As StreamReader = File.OpenText(Application.StartupPath & "\trans\safety.dat")
+        Dim FSafety As StreamReader = Nothing
         Try
+            FSafety = File.OpenText(Application.StartupPath & "\trans\safety.dat")
             Nb = StrPass(FSafety.ReadLine())
             Nb2 = StrPass(FSafety.ReadLine())
         Catch e1 As Exception
             Nb = 10 : Nb2 = 10
         End Try
         Console.WriteLine("The end of the stream has been reached.")
-        FSafety.Close()
+        If FSafety IsNot Nothing Then FSafety.Close()
         '------线性失稳报告----------
         KPcr = ReadPcr(AnsysJobFile, "Lrst.ini")
         PcrL = Pout * KPcr

@@ -339,13 +339,13 @@ Public Class FrmHead
         Temp = InputTxt(TxtTemp)
         '获取计算书所需结果
         '读取稳定性安全系数
-        Dim objReader As System.IO.StreamReader
+        Dim objReader As System.IO.StreamReader = Nothing
 
         '读取文件中的数据
-        objReader = System.IO.File.OpenText(Application.StartupPath & "\trans\safety.dat")
         ' safety.dat holds the linear factor on its first line and the nonlinear factor on its
-        ' second. Any read or conversion failure sets both to 10.
+        ' second. Any open, read or conversion failure sets both to 10.
         Try
+            objReader = System.IO.File.OpenText(Application.StartupPath & "\trans\safety.dat")
             Nb = CDbl(StrPass(objReader.ReadLine))
             Nb2 = CDbl(StrPass(objReader.ReadLine))
         Catch ex As Exception
@@ -354,7 +354,7 @@ Public Class FrmHead
         End Try
         '结束
         Console.WriteLine("The end of the stream has been reached.")
-        objReader.Close()
+        If objReader IsNot Nothing Then objReader.Close()
 
 
         '得到线性临界失稳外压

@@ -314,10 +314,11 @@ Public Class FrmShell
         Dim objTable As Word.Table
 
         '先读取safety文件
-        Dim objstream As StreamReader
-        objstream = File.OpenText(Application.StartupPath + "\trans\safety.dat")
+        Dim objstream As StreamReader = Nothing
         Try
-            ' When a line cannot be read or converted, both safety factors fall back to 10.
+            objstream = File.OpenText(Application.StartupPath + "\trans\safety.dat")
+            ' When the file cannot be opened or a line cannot be read or converted, both safety factors
+            ' fall back to 10.
             Nb = CDbl(StrPass(objstream.ReadLine))
             Nb2 = CDbl(StrPass(objstream.ReadLine))
         Catch ex As Exception
@@ -325,7 +326,7 @@ Public Class FrmShell
             Nb2 = 10
         End Try
         Console.WriteLine("The end of the stream has been reached.")
-        objstream.Close()
+        If objstream IsNot Nothing Then objstream.Close()
         ' Lcr = 1.1·Dn·√(Dn/Ts) separates long from short cylinders, and only one of Pcr1 and Pcr2
         ' is set. Example: Dn=1000, Ts=10, E=2e5 give Lcr=11000. A long cylinder gives Pcr1 =
         ' 2.19·2e5·0.01³ ≈ 0.438 MPa. With H=2000, Pcr2 = 2.6·2e5/(1e5·(2−0.045)) ≈ 2.66 MPa.
