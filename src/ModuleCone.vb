@@ -39,14 +39,14 @@ Module ModuleCone
         S1 = S1 & "se3=Asin(dns/2/(dns/2+Tshshang)*sin(pi/2+se2*pi/180))" & ChrW(13) & ChrW(10)
         S1 = S1 & "*AFUN,DEG" & ChrW(13) & ChrW(10)
         S1 = S1 & "*AFUN,RAD" & ChrW(13) & ChrW(10)
-        S1 = S1 & "se4=Acos(dns/2/sin(pi/2+se2)/(roundi+Tshshang)*sin(pi-se2-se3))" & ChrW(13) & ChrW(10)
+        S1 = S1 & "se4=Acos(dns/2/sin(pi/2+se2*pi/180)/(roundi+Tshshang)*sin(pi-se2*pi/180-se3))" & ChrW(13) & ChrW(10)
         S1 = S1 & "*AFUN,DEG" & ChrW(13) & ChrW(10)
         S1 = S1 & "vhorizon=(dns/2+Tshshang)*se4" & ChrW(13) & ChrW(10)
         S1 = S1 & "*AFUN,RAD" & ChrW(13) & ChrW(10)
-        S1 = S1 & "se5=Asin((dns/2/sin(pi/2+se2)*sin(pi/2-se2)+Tshshang/cos(se2))/(dns/2/(dns/2+Tshshang)/sin(pi/2+se2)*(dns/2/sin(pi/2+se2)*sin(pi/2-se2)+Tshshang/cos(se2))))" & ChrW(13) & ChrW(10)
+        S1 = S1 & "se5=Asin((dns/2/sin(pi/2+se2*pi/180)*sin(pi/2-se2*pi/180)+Tshshang/cos(se2*pi/180))/(dns/2/(dns/2+Tshshang)/sin(pi/2+se2*pi/180)*(dns/2/sin(pi/2+se2*pi/180)*sin(pi/2-se2*pi/180)+Tshshang/cos(se2*pi/180))))" & ChrW(13) & ChrW(10)
         S1 = S1 & "*AFUN,DEG" & ChrW(13) & ChrW(10)
-        S1 = S1 & "vvertical=(dns/2/(dns/2+Tshshang)/sin(pi/2+se2)*(dns/2/sin(pi/2+se2)*sin(pi/2-se2)+Tshshang/cos(se2)))*sin(se5*180/pi)" & ChrW(13) & ChrW(10)
-        S1 = S1 & "*AFUN,DEG" & ChrW(13) & ChrW(10) & ChrW(13) & ChrW(10)
+        S1 = S1 & "vvertical=(dns/2/(dns/2+Tshshang)/sin(90+se2)*(dns/2/sin(90+se2)*sin(90-se2)+Tshshang/cos(se2)))*sin(se5*180/pi)" & ChrW(13) & ChrW(10)
+        S1 = S1 & "*AFUN,RAD" & ChrW(13) & ChrW(10) & ChrW(13) & ChrW(10)
         '======Create Keypts
         ' Keypts for Main Arc L5
         S1 = S1 & "TDEN=2*pi*dns/2/nmainarc" & ChrW(13) & ChrW(10)
