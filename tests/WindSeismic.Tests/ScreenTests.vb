@@ -43,6 +43,13 @@ Public Class ScreenTests
         Assert.Equal(para, File.ReadAllLines(Path.Combine(Work, "Para.dat")))
         Assert.Equal({"Browse For Folder", "ANSYS命令文件保存于文件夹<" & Work & ">中！继续运行ANSYS吗？"}, Ui.Said)
         Assert.True(Ui.Run(Function() Ui.Find(form, "Button5").Enabled))
+        ' 确定计算 again in the same folder clears the results that the earlier run left there.
+        File.WriteAllText(Path.Combine(Work, "Lrst.ini"), "12" & vbCrLf)
+        Ui.Expect(Ui.Press("OK"), Ui.Press("Yes"))
+        Click(form, "Button2")
+        Ui.Expect()
+        Assert.Null(Report(form))
+        Assert.Equal({"计算未完成！请进入ANSYS完成计算后重试"}, Ui.Said)
         Ui.Run(Sub() form.Close())
     End Sub
 
