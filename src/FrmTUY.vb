@@ -239,7 +239,7 @@ Public Class FrmTUY
 
         Console.WriteLine("The end of the stream has been reached.")
         ANSYSFile.Close()
-        Dim READol3 As Integer
+        Dim ans As Integer
 
         '写物性参数到文件中
 
@@ -275,8 +275,8 @@ Public Class FrmTUY
         ANSYSFile2.Close()
 
         ' Style 4 shows Yes and No buttons.
-        READol3 = MsgBox("ANSYS命令文件保存于文件夹<" & ANSYSPath & ">中！继续运行ANSYS吗？", 4, "命令完成")
-        If READol3 = vbYes Then
+        ans = MsgBox("ANSYS命令文件保存于文件夹<" & ANSYSPath & ">中！继续运行ANSYS吗？", 4, "命令完成")
+        If ans = vbYes Then
             '具体要在客户机中设定的工作方向
             System.Environment.CurrentDirectory = ANSYSPath '设定本程序运行的当前工作目录。
             Try
