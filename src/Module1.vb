@@ -53,7 +53,7 @@ Module Module1
     ''' </summary>
     Function CalII(ByVal Di As Double, ByVal Delt As Double, ByVal C As Double)
         Dim I As Double
-        I = 3.141592653589793 * ((Di + (Delt - C)) ^ 3) * (Delt - C) / 8
+        I = Pi * ((Di + (Delt - C)) ^ 3) * (Delt - C) / 8
         CalII = I
     End Function
     '导入文本为数组
