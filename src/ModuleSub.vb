@@ -96,17 +96,14 @@ Module ModuleSub
     ''' Sin and Cos.
     ''' </summary>
     Function Tan(ByVal angle As Double)
-        Dim temp As Double = Math.Tan(Math.PI * angle / 180)
-        Return temp
+        Return Math.Tan(Math.PI * angle / 180)
     End Function
 
     Function Sin(ByVal angle As Double)
-        Dim temp As Double = Math.Sin(Math.PI * angle / 180)
-        Return temp
+        Return Math.Sin(Math.PI * angle / 180)
     End Function
 
     Function Cos(ByVal angle As Double)
-        Dim temp As Double = Math.Cos(Math.PI * angle / 180)
-        Return temp
+        Return Math.Cos(Math.PI * angle / 180)
     End Function
 End Module
