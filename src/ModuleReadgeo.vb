@@ -13,7 +13,6 @@ Module ModuleReadgeo
                 ReadPara = myFile.ReadLine()
             Next k
             System.Console.WriteLine("The end of the stream has been reached.")
-            myFile.Close()
         Catch e As System.Exception
             ReadPara = 0
         Finally
@@ -56,7 +55,6 @@ Module ModuleReadgeo
             Next k
             ReadParaCom = line.Substring(First, Nend)
             System.Console.WriteLine("The end of the stream has been reached.")
-            myFile.Close()
         Catch e As System.Exception
             ReadParaCom = 0
         Finally
@@ -76,7 +74,6 @@ Module ModuleReadgeo
             Next k
             ReadStrCom = line.Substring(First, Nend)
             System.Console.WriteLine("The end of the stream has been reached.")
-            myFile.Close()
         Catch e As System.Exception
             ' The numeric 0 is converted to the string "0", so on failure callers see "0" rather
             ' than an empty string.
