@@ -97,7 +97,6 @@ Module ModuleCone
         ' Create Areas
         S1 = S1 & "*do,i,1,Nmainarc," & ChrW(13) & ChrW(10)
         S1 = S1 & "*do,j,1,7," & ChrW(13) & ChrW(10)
-        S1 = S1 & "L,(i-1)*7+j+Nmainarc,(i-1)*7+j+1+Nmainarc" & ChrW(13) & ChrW(10)
         ' Line numbers for i=1, j=1 come out as 1, 14, 15, 7, 2, 8.
         S1 = S1 & "AL,(i-1)*2*7+2*j-1,(i-1)*2*7+2*j-1+2*7-1,(i-1)*2*7+2*j-1+2*7,(i-1)*2*7+2*j-1+6,(i-1)*2*7+2*j-1+1,(i-1)*2*7+2*j-1+7" & ChrW(13) & ChrW(10)
         ' 0.25, 0.5 and 0.75 times Nmainarc must be whole keypoint offsets, so Nmainarc must be a
@@ -124,7 +123,6 @@ Module ModuleCone
         ' Create Areas
         S1 = S1 & "*do,i,1,Nmainarc," & ChrW(13) & ChrW(10)
         S1 = S1 & "*do,j,1,7," & ChrW(13) & ChrW(10)
-        S1 = S1 & "L,i+(j-1)*7+Nmainarc,i+(j-1)*7+1+Nmainarc" & ChrW(13) & ChrW(10)
         S1 = S1 & "AL,i+(j-1)*7,i+(j-1)*7+7*nmainarc,i+(j-1)*7+7*nmainarc+1,i+(j-1)*7+1,i+(j-1)*7+1+1," & ChrW(13) & ChrW(10)
         S1 = S1 & "*enddo" & ChrW(13) & ChrW(10)
         S1 = S1 & "*enddo" & ChrW(13) & ChrW(10) & ChrW(13) & ChrW(10)

@@ -15,6 +15,9 @@ Public Class ConeTests
         Fill(form, ConeInput)
         Fill(form, "TxtTemp=150")
         Compute(form)
+        ' Model.mac draws each line once, so the area commands name the lines the loops made.
+        Dim lines() As String = File.ReadAllLines(Path.Combine(Work, "Model.mac")).Where(Function(l) l.StartsWith("L,")).ToArray()
+        Assert.Equal(lines.Distinct(), lines)
         PlaceResults("Cone", "10", "1.5", "1.3")
         Dim text As String = Report(form)
         Assert.Contains("| 设计温度(℃) | 150 |", text)
